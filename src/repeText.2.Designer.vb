@@ -1,0 +1,51 @@
+Partial Class repeText
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents rtb As System.Windows.Forms.RichTextBox
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageRepes As System.Windows.Forms.TabPage
+    Friend WithEvents lvRepes As System.Windows.Forms.ListView
+    Friend WithEvents HeaderPalabra As System.Windows.Forms.ColumnHeader
+    Friend WithEvents HeaderNum As System.Windows.Forms.ColumnHeader
+    Friend WithEvents UpDwnLongitudRepes As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LblDistancia As System.Windows.Forms.Label
+    Friend WithEvents lblLongitud As System.Windows.Forms.Label
+    Friend WithEvents UpDwnDistanciaRepes As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PanelModoRepes As System.Windows.Forms.Panel
+    Friend WithEvents upDownEmpiece As System.Windows.Forms.NumericUpDown
+    Friend WithEvents rbRepesEmpiece As System.Windows.Forms.RadioButton
+    Friend WithEvents rbRepesExacto As System.Windows.Forms.RadioButton
+    Friend WithEvents rbRepesFrases As System.Windows.Forms.RadioButton
+    Friend WithEvents TabPageBusquedas As System.Windows.Forms.TabPage
+    Friend WithEvents tbBusqueda As System.Windows.Forms.TextBox
+    Friend WithEvents lblTruncado As System.Windows.Forms.Label
+    Friend WithEvents MenuPrincipal As System.Windows.Forms.MenuStrip
+    Friend WithEvents ArchivoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AbrirMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gbTipoBusqueda As System.Windows.Forms.GroupBox
+    Friend WithEvents rbBuscContiene As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBuscRegEx As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBuscExacta As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBuscAprox As System.Windows.Forms.RadioButton
+    Friend WithEvents LinkCopia As System.Windows.Forms.LinkLabel
+    Friend WithEvents TrackBarZoom As System.Windows.Forms.TrackBar
+    Friend WithEvents rbRepesTermina As System.Windows.Forms.RadioButton
+    Friend WithEvents upDownTermina As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblNumOcurrencias As System.Windows.Forms.Label
+    Friend WithEvents LblZoom As System.Windows.Forms.Label
+    Friend WithEvents PnlOcurrencias As System.Windows.Forms.Panel
+    Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EdiciónToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopiarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PegarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BorrarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CortarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeleccionarTodoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextMenuRtb As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopiarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PegarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CortarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+End Class
