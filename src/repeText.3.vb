@@ -243,16 +243,6 @@ Partial Public Class repeText
 
     End Sub
 
-    Enum TipoBusqueda
-        Empiece
-        Terminacion
-        Exacta
-        Cualquiera
-        Frases
-        VariasPalabras
-        Regex
-    End Enum
-
     ''' <summary>
     ''' Builds a pattern for the chosen mode and runs it over allTexto, case-sensitively. The result
     ''' is never Nothing: no pattern or an invalid one gives an empty collection.
@@ -280,7 +270,7 @@ Partial Public Class repeText
             ' Same pattern as Exacta: a whole-word match of the literal text, which may include
             ' spaces.
             exp = "(\b" & txt & "\b)"
-        ElseIf opcion = TipoBusqueda.Cualquiera Then
+        ElseIf opcion = TipoBusqueda.Contiene Then
             ' There are no word boundaries, so the text is also found inside longer words. An
             ' empty search gives "()", which matches the empty string at every position.
             exp = "(" & txt & ")"
