@@ -1,0 +1,16 @@
+#!/usr/bin/env bash
+# STAND-IN for the vendor's splash server: makes a self-signed certificate for www.vendor.example,
+# trusts it for Mono, maps the name to 127.0.0.1 in /etc/hosts and starts server.py in the
+# background. Running it again is harmless. Stop it with: kill "$(cat stubs/vendor-splash/server.pid)"
+set -e
+cd "$(dirname "$0")"
+if [ ! -f cert.pem ]; then
+  openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=www.vendor.example" \
+    -addext "subjectAltName=DNS:www.vendor.example" -keyout key.pem -out cert.pem 2>/dev/null
+fi
+cert-sync --quiet --user cert.pem >/dev/null
+grep -q "www.vendor.example" /etc/hosts || echo "127.0.0.1 www.vendor.example" >> /etc/hosts
+if [ -f server.pid ] && kill -0 "$(cat server.pid)" 2>/dev/null; then exit 0; fi
+nohup python3 server.py >server.log 2>&1 &
+echo $! > server.pid
+sleep 1
