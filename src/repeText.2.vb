@@ -647,6 +647,8 @@ Partial Public Class repeText
             End If
         ElseIf rbBuscVarias.Checked Then
             opcionBusqueda = TipoBusqueda.VariasPalabras
+        ElseIf rbBuscAprox.Checked Then
+            opcionBusqueda = TipoBusqueda.Aproximada
         End If
 
         Dim strBuscar As String

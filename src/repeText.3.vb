@@ -279,9 +279,12 @@ Partial Public Class repeText
             ' the ArgumentException branch below.
             exp = "(" & txtABuscar & ")"
         ElseIf opcion = TipoBusqueda.VariasPalabras Then
-            ' Regex.Escape leaves commas alone, so they can be turned into alternatives. Escaped
-            ' spaces stay, so in "casa, perro" the second alternative begins with a space.
-            exp = "(" & txt.Replace(",", "|") & ")"
+            ' Each comma-separated word, without the spaces around it, is one alternative.
+            exp = "(" & String.Join("|", txtABuscar.Split(","c).Select(Function(p) Regex.Escape(p.Trim()))) & ")"
+        ElseIf opcion = TipoBusqueda.Aproximada Then
+            ' The word without its gender and number ending, followed by any such ending: "niño"
+            ' finds niño, niña, niños and niñas, and "actor" finds actor, actora and actores.
+            exp = "(\b" & Regex.Escape(Regex.Replace(txtABuscar, "([aoe]?s|[aoe])$", "")) & "([aoe]s?|es)?\b)"
         End If
 
 
@@ -401,8 +404,8 @@ Partial Public Class repeText
     End Sub
 
     ''' <summary>
-    ''' Maps only lowercase accented vowels. Uppercase vowels and "ñ" are left unchanged, so "año"
-    ''' and "ano" stay distinct.
+    ''' Maps accented vowels to plain ones in their own case. "ñ" and "Ñ" are left unchanged, so
+    ''' "año" and "ano" stay distinct.
     ''' </summary>
     Private Function RemoveAccents(inputString As String) As String
         Dim regexA = New Regex("[áàäâ]", RegexOptions.Compiled)
@@ -410,12 +413,22 @@ Partial Public Class repeText
         Dim regexI = New Regex("[íìïî]", RegexOptions.Compiled)
         Dim regexO = New Regex("[óòöô]", RegexOptions.Compiled)
         Dim regexU = New Regex("[úùüû]", RegexOptions.Compiled)
+        Dim regexMayusA = New Regex("[ÁÀÄÂ]", RegexOptions.Compiled)
+        Dim regexMayusE = New Regex("[ÉÈËÊ]", RegexOptions.Compiled)
+        Dim regexMayusI = New Regex("[ÍÌÏÎ]", RegexOptions.Compiled)
+        Dim regexMayusO = New Regex("[ÓÒÖÔ]", RegexOptions.Compiled)
+        Dim regexMayusU = New Regex("[ÚÙÜÛ]", RegexOptions.Compiled)
 
         inputString = regexA.Replace(inputString, "a")
         inputString = regexE.Replace(inputString, "e")
         inputString = regexI.Replace(inputString, "i")
         inputString = regexO.Replace(inputString, "o")
         inputString = regexU.Replace(inputString, "u")
+        inputString = regexMayusA.Replace(inputString, "A")
+        inputString = regexMayusE.Replace(inputString, "E")
+        inputString = regexMayusI.Replace(inputString, "I")
+        inputString = regexMayusO.Replace(inputString, "O")
+        inputString = regexMayusU.Replace(inputString, "U")
 
         Return inputString
 
@@ -469,10 +482,9 @@ Partial Public Class repeText
             rtb.Clear()
             BorraResultados()
             Try
-                ' EndsWith is case-sensitive here, so a name ending in ".DOCX" falls through to
-                ' the plain-text branch. ".docx" needs its own check because it does not end with
-                ' ".doc".
-                If filename.EndsWith(".doc") Or filename.EndsWith(".docx") Then
+                ' The extension is compared ignoring case, so ".DOCX" opens as a Word document.
+                ' ".docx" needs its own check because it does not end with ".doc".
+                If filename.EndsWith(".doc", StringComparison.OrdinalIgnoreCase) Or filename.EndsWith(".docx", StringComparison.OrdinalIgnoreCase) Then
                     'Abrimos el documento word (solo lectura) y lo cargamos en el richtextbox
                     Dim _wordapp As Microsoft.Office.Interop.Word._Application = New Microsoft.Office.Interop.Word.Application
                     ' Suppresses Word dialogs while the document is opened from code.
@@ -488,10 +500,10 @@ Partial Public Class repeText
 
                     _doc.Close()
                     _wordapp.Quit()
-                ElseIf dlg.FileName.EndsWith(".rtf") Then
+                ElseIf dlg.FileName.EndsWith(".rtf", StringComparison.OrdinalIgnoreCase) Then
                     rtb.LoadFile(dlg.FileName)
 
-                ElseIf dlg.FileName.EndsWith(".pdf") Then
+                ElseIf dlg.FileName.EndsWith(".pdf", StringComparison.OrdinalIgnoreCase) Then
                     Dim Lector As New LectorPDF
                     rtb.Text = Lector.ReadPdfFile(dlg.FileName)
                     EsPDF = True
@@ -569,7 +581,9 @@ Partial Public Class repeText
     End Sub
 
     Private Sub BuscaRepesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BuscaRepesToolStripMenuItem.Click
-        MuestraRepes()
+        ' Runs the Repeticiones search on the text now in the box, as Buscar does on that tab.
+        TabControl.SelectedTab = TabPageRepes
+        btnBusca_Click(btnBusca, e)
     End Sub
 
 

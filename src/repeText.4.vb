@@ -28,6 +28,7 @@ Partial Public Class repeText
         Terminacion = 4
         Regex = 5
         VariasPalabras = 6
+        Aproximada = 7
     End Enum
 
     ''' <summary>
