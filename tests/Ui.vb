@@ -69,9 +69,13 @@ Public Module Ui
         reloj.Start()
     End Sub
 
-    ''' <summary>Answers the program's open-file dialog with ruta, then clicks Archivo › Abrir.</summary>
-    Public Sub Abre(f As repeText, ruta As String)
+    ''' <summary>
+    ''' Answers the program's open-file dialog with ruta, then clicks Archivo › Abrir; mensaje, when
+    ''' given, answers the message box that the program shows after it.
+    ''' </summary>
+    Public Sub Abre(f As repeText, ruta As String, Optional mensaje As Action(Of Form) = Nothing)
         AlAbrirse(Sub(dlg)
+                      If mensaje IsNot Nothing Then AlAbrirse(mensaje)
                       Controles(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
                       Controles(dlg).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
                   End Sub)

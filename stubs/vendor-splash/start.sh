@@ -8,6 +8,9 @@ if [ ! -f cert.pem ]; then
   openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=www.vendor.example" \
     -addext "subjectAltName=DNS:www.vendor.example" -keyout key.pem -out cert.pem 2>/dev/null
 fi
+# The Mono store files a certificate under its subject: an older one for this name is cleared first,
+# or syncing the new one would remove it again.
+cert-sync --quiet --user /dev/null >/dev/null
 cert-sync --quiet --user cert.pem >/dev/null
 grep -q "www.vendor.example" /etc/hosts || echo "127.0.0.1 www.vendor.example" >> /etc/hosts
 if [ -f server.pid ] && kill -0 "$(cat server.pid)" 2>/dev/null; then exit 0; fi
