@@ -68,7 +68,7 @@ Partial Class frmAcercaDe
         Me.MinimizeBox = False
         Me.Name = "frmAcercaDe"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Acerca de RepeTexto"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -21,7 +21,12 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property BorderlineColor As Color
         Public ReadOnly Property BorderSkin As New BorderSkin
         Public ReadOnly Property ChartAreas As New Collection(Of ChartArea)
-        Public ReadOnly Property Series As New Collection(Of Charting.Series)
+        Public ReadOnly Property Series As New ObservableCollection(Of Charting.Series)
+
+        Public Sub New()
+            ' The chart is painted again whenever its series change.
+            AddHandler Series.CollectionChanged, Sub() Invalidate()
+        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
