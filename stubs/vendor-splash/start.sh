@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # STAND-IN for the vendor's splash server: makes a self-signed certificate for www.vendor.example,
 # trusts it for Mono, maps the name to 127.0.0.1 in /etc/hosts and starts server.py in the
-# background. Running it again is harmless. Stop it with: kill "$(cat stubs/vendor-splash/server.pid)"
+# background. Running it again restarts it. Stop it with: kill "$(cat stubs/vendor-splash/server.pid)"
 set -e
 cd "$(dirname "$0")"
 if [ ! -f cert.pem ]; then
@@ -13,7 +13,8 @@ fi
 cert-sync --quiet --user /dev/null >/dev/null
 cert-sync --quiet --user cert.pem >/dev/null
 grep -q "www.vendor.example" /etc/hosts || echo "127.0.0.1 www.vendor.example" >> /etc/hosts
-if [ -f server.pid ] && kill -0 "$(cat server.pid)" 2>/dev/null; then exit 0; fi
+# A server started before is stopped and started again.
+if [ -f server.pid ]; then kill "$(cat server.pid)" 2>/dev/null && sleep 0.5 || true; fi
 nohup python3 server.py >server.log 2>&1 &
 echo $! > server.pid
-sleep 1
+for _ in $(seq 40); do (echo > /dev/tcp/127.0.0.1/443) 2>/dev/null && break; sleep 0.25; done
