@@ -13,8 +13,8 @@ fi
 cert-sync --quiet --user /dev/null >/dev/null
 cert-sync --quiet --user cert.pem >/dev/null
 grep -q "www.vendor.example" /etc/hosts || echo "127.0.0.1 www.vendor.example" >> /etc/hosts
-# A server started before is stopped and started again.
-if [ -f server.pid ]; then kill "$(cat server.pid)" 2>/dev/null && sleep 0.5 || true; fi
-nohup python3 server.py >server.log 2>&1 &
+# A stand-in started before, from this folder or another copy, is stopped and this one started.
+pkill -f "vendor-splash/server.py" && sleep 0.5 || true
+nohup python3 "$PWD/server.py" >server.log 2>&1 &
 echo $! > server.pid
 for _ in $(seq 40); do (echo > /dev/tcp/127.0.0.1/443) 2>/dev/null && break; sleep 0.25; done
