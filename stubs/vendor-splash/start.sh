@@ -8,9 +8,9 @@ if [ ! -f cert.pem ]; then
   openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=www.vendor.example" \
     -addext "subjectAltName=DNS:www.vendor.example" -keyout key.pem -out cert.pem 2>/dev/null
 fi
-# The Mono store files a certificate under its subject: an older one for this name is cleared first,
-# or syncing the new one would remove it again.
-cert-sync --quiet --user /dev/null >/dev/null
+# Mono's store files a certificate under its subject's hash: an older one for this name is removed
+# first, or syncing the new one would remove it again.
+rm -f "$HOME/.config/.mono/new-certs/Trust/$(openssl x509 -noout -subject_hash -in cert.pem).0"
 cert-sync --quiet --user cert.pem >/dev/null
 grep -q "www.vendor.example" /etc/hosts || echo "127.0.0.1 www.vendor.example" >> /etc/hosts
 # A stand-in started before, from this folder or another copy, is stopped and this one started.
