@@ -65,8 +65,8 @@ Public Class SeparadorSilabas
             End If
 
             'Localiza inicio de sílaba(ataque y núcleo)
-            Dim sIni As Integer = Ataque(m_palabra, PosSilabaTonica)
-            Dim sFin As Integer = Nucleo(m_palabra, sIni)
+            Dim sIni As Integer = Ataque(m_palabra.ToLower, PosSilabaTonica)
+            Dim sFin As Integer = Nucleo(m_palabra.ToLower, sIni)
 
             ' Búsqueda de vocal fuerte
             If sFin > sIni Then
@@ -318,11 +318,11 @@ Public Class SeparadorSilabas
                     If c1 = "l"c AndAlso c2 = "l"c Then Return pos
                     If c1 = "c"c AndAlso c2 = "h"c Then Return pos
                     If c1 = "r"c AndAlso c2 = "r"c Then Return pos
-                    If c1 <> "s"c AndAlso c1 <> "r"c AndAlso c2 = "h"c Then Return pos
+                    If c1 <> "s"c AndAlso c1 <> "r"c AndAlso c2 = "h"c Then Return pos + 1
 
                     If c2 = "y"c Then
                         If c1 = "s"c OrElse c1 = "l"c OrElse c1 = "r"c OrElse c1 = "n"c _
-                            OrElse c1 = "c"c Then Return pos
+                            OrElse c1 = "c"c Then Return pos + 1
                         pos += 1
                         Return pos
                     End If
@@ -438,10 +438,10 @@ Public Class SeparadorSilabas
                 ' Reaching here took two or more loop passes, each consuming characters, so lonPal
                 ' - 2 is valid.
                 Dim c2 As Char = pal(lonPal - 2)
-                ' Without an accent, endings in a vowel, n, y, or s after a vowel stress the
-                ' penultimate, e.g. "examen" gives 2 of 3; others the last, e.g. "reloj" gives 2
-                ' of 2.
-                If Not esConsonante(c) OrElse c = "y"c OrElse c = "n"c OrElse (c = "s"c AndAlso Not esConsonante(c2)) Then
+                ' Without an accent, endings in a vowel, n, or s after a vowel stress the
+                ' penultimate, e.g. "examen" gives 2 of 3; others, y among them, the last, e.g.
+                ' "reloj" gives 2 of 2.
+                If Not esConsonante(c) OrElse c = "n"c OrElse (c = "s"c AndAlso Not esConsonante(c2)) Then
                     m_silabatonica = NumSilabas - 1
                 Else
                     m_silabatonica = NumSilabas

@@ -2,10 +2,13 @@
 Public Class ReglasTests
 
     <Fact>
-    Sub SeparadorSilabas_EncuentraLaVocalTonica()
-        Dim palabras As String() = {"canción", "árbol", "lápiz", "mañana", "casa", "cantan", "lunes", "reloj", "ciudad"}
-        Dim esperadas As Integer() = {5, 0, 1, 3, 1, 1, 1, 3, 4}
+    Sub SeparadorSilabas_SeparaYEncuentraLaVocalTonica()
+        Dim palabras As String() = {"canción", "árbol", "lápiz", "mañana", "casa", "cantan", "lunes", "reloj", "ciudad", "estoy"}
+        Dim esperadas As Integer() = {5, 0, 1, 3, 1, 1, 1, 3, 4, 3}
         Assert.Equal(esperadas, palabras.Select(Function(p) New SeparadorSilabas(p).PosVocalTonica).ToArray())
+        ' an-he-lo and in-yec-to: the consonant before h or y closes the syllable before it.
+        Assert.Equal({0, 2, 4}, New SeparadorSilabas("anhelo").PosicionSilabas)
+        Assert.Equal({0, 2, 5}, New SeparadorSilabas("inyecto").PosicionSilabas)
     End Sub
 
     <Fact>
