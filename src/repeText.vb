@@ -181,7 +181,8 @@ Partial Public Class repeText
         Next
 
         Clipboard.Clear()
-        Clipboard.SetText(lineaTexto)
+        ' With no rows there is nothing to copy, and SetText refuses an empty text.
+        If lineaTexto <> "" Then Clipboard.SetText(lineaTexto)
     End Sub
 #End Region
 

@@ -156,6 +156,8 @@ Public Class TrabajosTests
     Sub CopiaResultados_PoneLasFilasEnElPortapapeles()
         Ui.Run(Sub()
                    Dim f As repeText = NuevoRepeText(Texto)
+                   Lanza(f.LinkCopia, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.LinkCopia.Links(0)))
+                   Assert.Equal("", Clipboard.GetText())
                    f.btnBusca.PerformClick()
                    Lanza(f.LinkCopia, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.LinkCopia.Links(0)))
                    Assert.Equal(" casa" & vbTab & " 3" & vbTab & vbNewLine & " grande" & vbTab & " 2" & vbTab & vbNewLine, Clipboard.GetText())
