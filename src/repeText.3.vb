@@ -509,8 +509,9 @@ Partial Public Class repeText
                     EsPDF = True
 
                 Else
-                    ' Closed when the StreamReader below is disposed.
-                    Dim fs As FileStream = New FileStream(dlg.FileName, FileMode.Open)
+                    ' Closed when the StreamReader below is disposed. Read access alone opens a
+                    ' read-only file, and sharing lets a file that another program holds open load.
+                    Dim fs As FileStream = New FileStream(dlg.FileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
 
                     'Lee el fichero para que funcione con caracteres especiales (por ejemplo acentos) en rtb
                     Using sr As StreamReader = New StreamReader(fs, System.Text.Encoding.Default)

@@ -151,7 +151,10 @@ Public Class ReglasTests
                    Dim doc As String = Path.Combine(carpeta, "viejo.doc")
                    File.WriteAllBytes(doc, {&HD0, &HCF, &H11, &HE0})
                    Dim f As repeText = NuevoRepeText()
-                   Abre(f, txt)
+                   ' Another program holds the file open for writing.
+                   Using otro As New FileStream(txt, FileMode.Open, FileAccess.Write, FileShare.Read)
+                       Abre(f, txt, Sub(dlg) dlg.Close())
+                   End Using
                    Assert.Equal("El ñandú corre.", f.rtb.Text)
                    Abre(f, rtf)
                    Assert.Equal("Hola desde RTF.", f.rtb.Text.Trim())

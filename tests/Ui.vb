@@ -55,8 +55,8 @@ Public Module Ui
         control.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {args})
     End Sub
 
-    ''' <summary>Answers the next form that opens: respuesta gets it once it is shown.</summary>
-    Public Sub AlAbrirse(respuesta As Action(Of Form))
+    ''' <summary>Answers the next form that opens: respuesta gets it once it is shown; disposing the timer returned cancels that.</summary>
+    Public Function AlAbrirse(respuesta As Action(Of Form)) As Windows.Forms.Timer
         Dim antes As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
         Dim reloj As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler reloj.Tick, Sub()
@@ -67,19 +67,22 @@ Public Module Ui
                                    End If
                                End Sub
         reloj.Start()
-    End Sub
+        Return reloj
+    End Function
 
     ''' <summary>
     ''' Answers the program's open-file dialog with ruta, then clicks Archivo › Abrir; mensaje, when
-    ''' given, answers the message box that the program shows after it.
+    ''' given, answers the message box that the program may show after it.
     ''' </summary>
     Public Sub Abre(f As repeText, ruta As String, Optional mensaje As Action(Of Form) = Nothing)
+        Dim respuestaMensaje As Windows.Forms.Timer = Nothing
         AlAbrirse(Sub(dlg)
-                      If mensaje IsNot Nothing Then AlAbrirse(mensaje)
+                      If mensaje IsNot Nothing Then respuestaMensaje = AlAbrirse(mensaje)
                       Controles(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
                       Controles(dlg).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
                   End Sub)
         f.AbrirMenuItem.PerformClick()
+        If respuestaMensaje IsNot Nothing Then respuestaMensaje.Dispose()
     End Sub
 
     ''' <summary>The text of a message box shown by MsgBox.</summary>
