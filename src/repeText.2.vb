@@ -360,7 +360,7 @@ Partial Public Class repeText
 
                 ' Only whitespace may separate the words of a phrase; punctuation between word j
                 ' and word j+1 prevents a phrase starting at j.
-                If Trim(allTexto.Substring(m.Item(j).Index + m.Item(j).Length, m.Item(j + 1).Index - m.Item(j).Index - m.Item(j).Length)).Length > 0 Then
+                If allTexto.Substring(m.Item(j).Index + m.Item(j).Length, m.Item(j + 1).Index - m.Item(j).Index - m.Item(j).Length).Trim().Length > 0 Then
                     Continue For
                 End If
 
@@ -370,7 +370,7 @@ Partial Public Class repeText
                 ' two shorter phrases contained in this one.
                 If wc > 2 Then
                     For k As Integer = 2 To wc - 1
-                        If Trim(allTexto.Substring(m.Item(j + k - 1).Index + m.Item(j + k - 1).Length, m.Item(j + k).Index - m.Item(j + k - 1).Index - m.Item(j + k - 1).Length)).Length > 0 Then
+                        If allTexto.Substring(m.Item(j + k - 1).Index + m.Item(j + k - 1).Length, m.Item(j + k).Index - m.Item(j + k - 1).Index - m.Item(j + k - 1).Length).Trim().Length > 0 Then
                             bolDenegar = True
                             Exit For
                         End If
@@ -396,7 +396,7 @@ Partial Public Class repeText
                     Dim clave As String = stTexto & " " & m.Item(j + wc - 1).Value
                     If Not dictResults.ContainsKey(clave) Then
                         Dim hsres = New HashSet(Of Resultado)
-                        hsres.Add(New Resultado(j, m.Item(j).Index, clave.Length))
+                        hsres.Add(New Resultado(j, m.Item(j).Index, m.Item(j + wc - 1).Index + m.Item(j + wc - 1).Length - m.Item(j).Index))
                         dictResults.Add(clave, hsres)
                         If wc > 2 Then
                             ' The relation is recorded once per key, on the first occurrence of
