@@ -7,14 +7,15 @@ Public Class Splash
         Try
 
             If (My.Computer.Network.IsAvailable) Then
-                Dim wc As WebClient = New WebClient()
-                ' Applies TLS 1.2 to every later connection in the process.
-                ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
-                Dim bytes As Byte() = wc.DownloadData("https://www.vendor.example/repetext/splash/splash1.jpg")
-                ' The stream is kept open because Image.FromStream needs it while the image lives.
-                Dim ms As System.IO.MemoryStream = New System.IO.MemoryStream(bytes)
-                PictureBoxSplash.Image = System.Drawing.Image.FromStream(ms)
-                strVinculo = wc.DownloadString("https://www.vendor.example/repetext/splash/splash1.txt")
+                Using wc As WebClient = New WebClient()
+                    ' Applies TLS 1.2 to every later connection in the process.
+                    ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
+                    Dim bytes As Byte() = wc.DownloadData("https://www.vendor.example/repetext/splash/splash1.jpg")
+                    ' The stream is kept open because Image.FromStream needs it while the image lives.
+                    Dim ms As System.IO.MemoryStream = New System.IO.MemoryStream(bytes)
+                    PictureBoxSplash.Image = System.Drawing.Image.FromStream(ms)
+                    strVinculo = wc.DownloadString("https://www.vendor.example/repetext/splash/splash1.txt")
+                End Using
             End If
 
 
