@@ -589,7 +589,8 @@ Partial Public Class repeText
 
 
     Private Sub AyudaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AyudaToolStripMenuItem1.Click
-        Help.ShowHelp(Me, "repeText.chm")
+        ' The help file lies beside the exe, whatever the working folder is.
+        Help.ShowHelp(Me, Path.Combine(Application.StartupPath, "repeText.chm"))
     End Sub
 
     Private Sub AcercaDeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AcercaDeToolStripMenuItem.Click
