@@ -1,7 +1,5 @@
 Option Explicit On
 Option Strict On
-Imports System.Collections.Generic
-Imports System
 
 
 Public Class SeparadorSilabas

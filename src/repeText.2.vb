@@ -1,6 +1,4 @@
-Imports System.Windows.Forms.DataVisualization.Charting
 Imports System.Text.RegularExpressions
-Imports iText.Kernel.Colors
 
 Partial Public Class repeText
     Inherits Form

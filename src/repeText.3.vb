@@ -1,11 +1,6 @@
 Imports System.IO 'StreamReader
-Imports System.Reflection 'BindFlags
 Imports System.Text.RegularExpressions 'Funciones de expresiones regulares
-Imports System.Runtime.CompilerServices 'Extensions
 Imports System.Windows.Forms.DataVisualization.Charting 'Gráficos de estadísticas
-
-Imports iText.Kernel.Pdf
-Imports System.Text
 
 
 Partial Public Class repeText

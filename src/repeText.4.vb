@@ -1,7 +1,3 @@
-Imports System.Text.RegularExpressions
-Imports iText.Kernel.Pdf
-Imports System.Windows.Forms.DataVisualization.Charting
-
 Partial Public Class repeText
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,4 @@
-Imports System.IO
 Imports System.Text.RegularExpressions
-Imports itext.kernel.pdf.canvas.parser
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class repeText
     Inherits System.Windows.Forms.Form
