@@ -5,7 +5,6 @@ Partial Public Class repeText
 
     Private WithEvents rtbOcurrencias As RichTextBox
     Dim mc As MatchCollection
-    Private Shared ReadOnly n As Object = Type.Missing
     Dim dictResults As New Dictionary(Of String, HashSet(Of Resultado))
     Dim dictResultsRimas As New Dictionary(Of String, HashSet(Of Resultado))
     'diccionario que guarde la posición del primer elemento y hasta donde llega en el texto
@@ -103,16 +102,16 @@ Partial Public Class repeText
         My.Settings.IgnoraMayus = chkMayus.Checked
         My.Settings.IgnoraAcentos = chkAcentos.Checked
 
-        ' The numbers 0 to 3 must stay in step with the Select in CargaSettings. If no radio
-        ' button is checked, the previously stored ModoRepes is kept.
+        ' The values must stay in step with the Select in CargaSettings. If no radio button is
+        ' checked, the previously stored ModoRepes is kept.
         If rbRepesExacto.Checked Then
-            My.Settings.ModoRepes = 0
+            My.Settings.ModoRepes = ModoRepes.Exacto
         ElseIf rbRepesFrases.Checked Then
-            My.Settings.ModoRepes = 1
+            My.Settings.ModoRepes = ModoRepes.Frases
         ElseIf rbRepesEmpiece.Checked Then
-            My.Settings.ModoRepes = 2
+            My.Settings.ModoRepes = ModoRepes.Empiece
         ElseIf rbRepesTermina.Checked Then
-            My.Settings.ModoRepes = 3
+            My.Settings.ModoRepes = ModoRepes.Termina
         End If
         ' These values are saved from the controls, so they are only as valid as each control's
         ' Minimum and Maximum allow.
@@ -139,13 +138,13 @@ Partial Public Class repeText
         chkAcentos.Checked = My.Settings.IgnoraAcentos
         ' A stored value outside 0 to 3 leaves the radio buttons as the designer set them.
         Select Case My.Settings.ModoRepes
-            Case 0
+            Case ModoRepes.Exacto
                 rbRepesExacto.Checked = True
-            Case 1
+            Case ModoRepes.Frases
                 rbRepesFrases.Checked = True
-            Case 2
+            Case ModoRepes.Empiece
                 rbRepesEmpiece.Checked = True
-            Case 3
+            Case ModoRepes.Termina
                 rbRepesTermina.Checked = True
         End Select
         ' Assigning a NumericUpDown value outside its Minimum and Maximum throws
@@ -167,13 +166,13 @@ Partial Public Class repeText
     Private Sub LinkCopiaRepes(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkCopia.LinkClicked
         'copia el contenido de la tabla de resultados para poder pegarla en cualquier otra aplicación, sin necesidad de verla en pantalla
         Dim lineaTexto As String = ""
-        ' colHead walks the rows, not the headers. Column headers are not copied.
-        For colHead As Integer = 0 To lvRepes.Items.Count - 1
-            For col As Integer = 0 To lvRepes.Items(colHead).SubItems.Count - 1
+        ' Column headers are not copied.
+        For fila As Integer = 0 To lvRepes.Items.Count - 1
+            For col As Integer = 0 To lvRepes.Items(fila).SubItems.Count - 1
                 ' Each cell is written as a space, the text and a tab. For example, a row "casa"
                 ' and "3" becomes " casa" + Tab + " 3" + Tab, so every line ends with a tab before
                 ' the line break.
-                lineaTexto = lineaTexto + " " + lvRepes.Items(colHead).SubItems(col).Text + vbTab
+                lineaTexto = lineaTexto + " " + lvRepes.Items(fila).SubItems(col).Text + vbTab
             Next
             lineaTexto = lineaTexto + vbNewLine
         Next
