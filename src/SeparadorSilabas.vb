@@ -127,8 +127,7 @@ Public Class SeparadorSilabas
 
     'es hiato
     Private Function Hiato() As Boolean
-        Dim letra As Char
-        letra = m_palabra(letraTildada)
+        Dim letra As Char = m_palabra(letraTildada)
 
         'si hay qu se asume que no hay hiato
         If letraTildada > 1 AndAlso m_palabra(letraTildada - 1) = "u"c AndAlso m_palabra(letraTildada - 2) = "q"c Then
@@ -208,7 +207,7 @@ Public Class SeparadorSilabas
                     pos += 1
 
                 ' An accented close vowel is a nucleus on its own.
-                Case "í"c, "ì"c, "ú"c, "ù"c, "í"c, "ì"c, "Í"c, "Ì"c, "ú"c, "ù"c, "Ú"c, "Ù"c, "ü"c, "Ü"c
+                Case "í"c, "ì"c, "ú"c, "ù"c, "Í"c, "Ì"c, "Ú"c, "Ù"c, "ü"c, "Ü"c
                     letraTildada = pos
                     vocFuer = 1
                     pos += 1
@@ -362,7 +361,7 @@ Public Class SeparadorSilabas
                     Return pos
                 End If
                 'grupos que no inician sílaba
-                If (c2 = "p"c AndAlso c3 = "t"c) OrElse (c2 = "c"c AndAlso c3 = "t"c) OrElse (c2 = "c"c AndAlso c3 = "n"c) OrElse (c2 = "p"c AndAlso c3 = "s"c) OrElse (c2 = "m"c AndAlso c3 = "n"c) OrElse (c2 = "g"c AndAlso c3 = "n"c) OrElse (c2 = "f"c AndAlso c3 = "t"c) OrElse (c2 = "p"c AndAlso c3 = "n"c) OrElse (c2 = "c"c AndAlso c3 = "z"c) OrElse (c2 = "t"c AndAlso c3 = "s"c) OrElse (c2 = "t"c AndAlso c3 = "s"c) Then
+                If (c2 = "p"c AndAlso c3 = "t"c) OrElse (c2 = "c"c AndAlso c3 = "t"c) OrElse (c2 = "c"c AndAlso c3 = "n"c) OrElse (c2 = "p"c AndAlso c3 = "s"c) OrElse (c2 = "m"c AndAlso c3 = "n"c) OrElse (c2 = "g"c AndAlso c3 = "n"c) OrElse (c2 = "f"c AndAlso c3 = "t"c) OrElse (c2 = "p"c AndAlso c3 = "n"c) OrElse (c2 = "c"c AndAlso c3 = "z"c) OrElse (c2 = "t"c AndAlso c3 = "s"c) Then
                     pos += 1
                     Return pos
                 End If

@@ -274,10 +274,7 @@ Partial Public Class repeText
 
     Private Sub lvRepes_ItemSelectionChanged(sender As Object, e As ListViewItemSelectionChangedEventArgs) Handles lvRepes.ItemSelectionChanged
 
-        Dim strRepe As String = Nothing
-
-        strRepe = e.Item.Name
-
+        Dim strRepe As String = e.Item.Name
 
         ' Name is the dictResults key; for Empiece and Terminacion several rows share it.
         Dim hsResultados As HashSet(Of Resultado) = dictResults(strRepe)
@@ -326,7 +323,6 @@ Partial Public Class repeText
             Next
 
             If opcionRepes = TipoBusqueda.Empiece OrElse opcionRepes = TipoBusqueda.Terminacion Then
-                Dim f As Font = New Font(Me.lvRepes.Font, FontStyle.Bold)
                 For Each l As ListViewItem In Me.lvRepes.Items
                     If l.Name = e.Item.Name Then
                         l.Font = Nothing
@@ -563,10 +559,7 @@ Partial Public Class repeText
 
     Private Sub lvRimas_ItemSelectionChanged(sender As Object, e As ListViewItemSelectionChangedEventArgs) Handles lvRimas.ItemSelectionChanged
 
-        Dim strRima As String = Nothing
-
-        strRima = e.Item.Name
-
+        Dim strRima As String = e.Item.Name
 
         Dim hsResultados As HashSet(Of Resultado) = dictResultsRimas(strRima)
 
@@ -697,7 +690,7 @@ Partial Public Class repeText
                 If regMatches.Count > MaxFilasAMostrar Then
                     MsgBox("Demasiadas ocurrencias. Se mostrarán las " & MaxFilasAMostrar & " primeras.")
                     Call InicializaBarraDeProgreso(MaxFilasAMostrar)
-                    For idx As Integer = 0 To 299
+                    For idx As Integer = 0 To MaxFilasAMostrar - 1
                         Dim m As Match = regMatches.Item(idx)
                         AñadeHighLight(m.Index, m.Length, colorResult)
                         Call RellenaPanelOcurrencias(m, alto)

@@ -58,7 +58,7 @@ Partial Public Class repeText
         rtbOcurrencias.Text = resultado
         rtbOcurrencias.ReadOnly = True
         rtbOcurrencias.Cursor = Cursors.Arrow
-        rtbOcurrencias.ScrollBars() = RichTextBoxScrollBars.None
+        rtbOcurrencias.ScrollBars = RichTextBoxScrollBars.None
         rtbOcurrencias.ForeColor = Color.DarkBlue
         rtbOcurrencias.AutoWordSelection = False
 
@@ -286,8 +286,7 @@ Partial Public Class repeText
         Try
             If Not String.IsNullOrEmpty(exp) Then
                 Dim reg As New Regex(exp)
-                Dim resu As MatchCollection = reg.Matches(allTexto)
-                Return resu
+                Return reg.Matches(allTexto)
             Else
                 ' MatchCollection has no public constructor. Matching "a" against an empty string
                 ' yields an empty one.
