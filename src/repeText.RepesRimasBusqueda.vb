@@ -179,10 +179,10 @@ Partial Public Class repeText
             ListadoFrasesRelacionadas.Clear()
         End If
 
-        Dim hshBorrar As New List(Of String)
+        Dim clavesBorrar As New List(Of String)
         For Each entrada As KeyValuePair(Of String, HashSet(Of Resultado)) In dictResults
             If entrada.Value.Count < 2 Then
-                hshBorrar.Add(entrada.Key)
+                clavesBorrar.Add(entrada.Key)
             Else
                 If bolConsideraDistanciaEntreRepes = True Then
                     Dim HsResultados As HashSet(Of Resultado) = entrada.Value
@@ -219,13 +219,13 @@ Partial Public Class repeText
                         HsResultados.Remove(i)
                     Next
                     If HsResultados.Count < 2 Then
-                        hshBorrar.Add(entrada.Key)
+                        clavesBorrar.Add(entrada.Key)
                     End If
                 End If
             End If
         Next
 
-        For Each key As String In hshBorrar
+        For Each key As String In clavesBorrar
             dictResults.Remove(key)
         Next
 
@@ -623,12 +623,12 @@ Partial Public Class repeText
         ElseIf rbBuscRegEx.Checked Then
             opcionBusqueda = TipoBusqueda.Regex
             If IgnorarMayus Then
-                Dim regar() As Char = tbBusqueda.Text.ToCharArray
-                For i As Integer = LBound(regar) To UBound(regar)
+                Dim patron() As Char = tbBusqueda.Text.ToCharArray
+                For i As Integer = LBound(patron) To UBound(patron)
                     ' Lowercasing the pattern turns escapes such as \D, \S or \W into \d, \s or
                     ' \w, which match the opposite set, so the user is warned. Cancel stops the
                     ' search, and the warning repeats for each such escape.
-                    If regar(i) = "\"c AndAlso i < UBound(regar) AndAlso Char.IsUpper(regar(i + 1)) Then
+                    If patron(i) = "\"c AndAlso i < UBound(patron) AndAlso Char.IsUpper(patron(i + 1)) Then
                         Dim caso As Integer = MsgBox("Está activa la opción de 'Ignorar mayúsculas/minúsculas', por lo que es posible que no se evalúe correctamente la expresión regular, cuyas secuencias distinguen entre mayúsculas y minúsculas.", MsgBoxStyle.OkCancel + MsgBoxStyle.Information)
                         If caso = MsgBoxResult.Cancel Then
                             Exit Sub
